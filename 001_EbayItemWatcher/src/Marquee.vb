@@ -1,0 +1,9 @@
+Option Explicit On 
+
+
+''' <summary>
+''' Declares no members, so it carries no state or behaviour.
+''' </summary>
+Public Class Marquee
+
+End Class
