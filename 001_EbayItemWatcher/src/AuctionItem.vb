@@ -70,6 +70,13 @@ Public Class AuctionItem
 #Region "Properties"
 
     ''' <summary>
+    ''' Every item's alerts go to the program's Alerter.
+    ''' </summary>
+    Public Sub New()
+        If Not IsNothing([Global].Alerter) Then AddHandler Alert, AddressOf [Global].Alerter.HandleAlertEvent
+    End Sub
+
+    ''' <summary>
     ''' Raises a Test alert regardless of the enabled switches and of FirstCheck.
     ''' </summary>
     Public Sub AlertTest()

@@ -116,6 +116,17 @@ namespace TickerControls
         }
 
         /// <summary>
+        /// Handles the mouse move event: a hover pauses the scroll. The pointer position is kept
+        /// only while no button is down, so during a drag it stays the point where it began.
+        /// </summary>
+        private void Marquee_MouseMove(object sender, MouseEventArgs e)
+        {
+            _MouseOver = true;
+            if (e.Button == MouseButtons.None)
+                _Offset = new Point(e.X, e.Y);
+        }
+
+        /// <summary>
         /// Handles the mouse leave event
         /// </summary>
         private void Marquee_MouseLeave(object sender, EventArgs e)

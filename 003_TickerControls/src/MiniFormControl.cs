@@ -27,6 +27,16 @@ namespace TickerControls
 
 
 		#region Component Methods
+
+		/// <summary>
+		/// The upper half of the end image is the close area, the lower half the resize area.
+		/// </summary>
+		public MiniFormControl()
+		{
+			InitializeComponent();
+			_CloseArea = new Rectangle(0, 0, this.Width, this.Height / 2);
+			_ResizeArea = new Rectangle(0, this.Height / 2, this.Width, this.Height - this.Height / 2);
+		}
 		
 		/// <summary>
 		/// Initializes the control. The control takes the size of the
@@ -81,6 +91,26 @@ namespace TickerControls
 			}
 		}
 
+
+		private void MiniControl_MouseDown(object sender, System.Windows.Forms.MouseEventArgs e)
+		{
+			_MouseDown = true;
+			_MousePos = new Point(e.X, e.Y);
+			_Offset = _MousePos;
+		}
+
+		/// <summary>
+		/// Dragging moves the form; dragging from the resize area changes its width instead.
+		/// </summary>
+		private void MiniControl_MouseMove(object sender, System.Windows.Forms.MouseEventArgs e)
+		{
+			if (!_MouseDown)
+				return;
+			if (HitTest(_MousePos, _ResizeArea))
+				ParentForm.Width += e.X - _Offset.X;
+			else
+				ParentForm.Location = new Point(ParentForm.Left + e.X - _Offset.X, ParentForm.Top + e.Y - _Offset.Y);
+		}
 
 		private void MiniControl_MouseUp(object sender, System.Windows.Forms.MouseEventArgs e)
 		{
