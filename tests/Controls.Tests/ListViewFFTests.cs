@@ -1,0 +1,53 @@
+using System.Windows.Forms;
+using ListViewVBX.ListViewVBX;
+using Xunit;
+
+namespace Controls.Tests
+{
+    public class ListViewFFTests
+    {
+        private class ListViewUnderTest : ListViewFF
+        {
+            public int Send(WM message)
+            {
+                var m = Message.Create(Handle, (int)message, System.IntPtr.Zero, System.IntPtr.Zero);
+                WndProc(ref m);
+                return m.Msg;
+            }
+
+            public void MoveMouse(int x, int y)
+            {
+                OnMouseMove(new MouseEventArgs(MouseButtons.None, 0, x, y, 0));
+            }
+        }
+
+        [Fact]
+        public void BackgroundErasingIsSkippedOnlyWhileARowIsUpdated()
+        {
+            using (var list = new ListViewUnderTest())
+            {
+                Assert.Equal((int)WM.ERASEBKGND, list.Send(WM.ERASEBKGND));
+                list.BeginUpdateItem(0);
+                Assert.Equal((int)WM.NULL, list.Send(WM.ERASEBKGND));
+                Assert.Equal((int)WM.PAINT, list.Send(WM.PAINT));
+                list.EndUpdateItem();
+                Assert.Equal((int)WM.ERASEBKGND, list.Send(WM.ERASEBKGND));
+            }
+        }
+
+        [Fact]
+        public void MovingOverNoRowReportsNoRowOrColumn()
+        {
+            using (var list = new ListViewUnderTest())
+            {
+                SubItemMouseOverEventArgs seen = null;
+                list.SubItemMouseOver += (sender, e) => seen = e;
+                list.MoveMouse(5, 7);
+                Assert.Null(seen.ListItem);
+                Assert.Equal(-1, seen.SubItemIndex);
+                Assert.Equal(5, seen.X);
+                Assert.Equal(7, seen.Y);
+            }
+        }
+    }
+}
