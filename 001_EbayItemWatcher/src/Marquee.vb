@@ -21,9 +21,10 @@ Public Class Marquee
         Me._Marquee.BackColor = Color.Black
         Me._Marquee.ForeColor = Color.Yellow
         Me._EndControl.Dock = DockStyle.Right
+        ' Sized before the docked controls are added, while the end control keeps its image's height.
+        Me.ClientSize = New Size(400, Me._EndControl.Height)
         Me.Controls.Add(Me._Marquee)
         Me.Controls.Add(Me._EndControl)
-        Me.ClientSize = New Size(400, Me._EndControl.Height)
         Me.Location = New Point(Screen.PrimaryScreen.WorkingArea.Right - Me.Width, Screen.PrimaryScreen.WorkingArea.Bottom - Me.Height)
         ' The window is made on the program's own thread, whichever thread shows it later.
         Me.CreateHandle()
