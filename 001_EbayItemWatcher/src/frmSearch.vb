@@ -30,7 +30,7 @@ Public Class frmSearch
 
     ''' <summary>
     ''' Reads the page of the address as given, or of the search or seller listing built from the
-    ''' entry, and adds every item address found on it.
+    ''' entry, and adds every item address found on it that isn't in the list yet.
     ''' </summary>
     Private Sub butImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butImport.Click
         Dim strEntry As String = txtSearch.Text.Trim
@@ -53,7 +53,7 @@ Public Class frmSearch
             Dim colAdded As New Specialized.StringCollection
             For Each oMatch As System.Text.RegularExpressions.Match In System.Text.RegularExpressions.Regex.Matches(strPage, "ViewItem&(?:amp;)?item=(\d+)")
                 Dim strItemURL As String = ITEM_URL & oMatch.Groups(1).Value
-                If Not colAdded.Contains(strItemURL) Then
+                If Not colAdded.Contains(strItemURL) AndAlso IsNothing(AuctionItems(strItemURL)) Then
                     colAdded.Add(strItemURL)
                     MainForm.AddNewItem(strItemURL)
                 End If

@@ -102,23 +102,29 @@ Public Class JobTests
 
     <Fact>
     Public Sub SearchImportsTheItemsOfATermAPageOrASeller()
+        For Each strNumber As String In New String() {"110001", "110002", "110003", "110004", "110005"}
+            AuctionItems.Remove(AuctionItems(ITEM_URL & strNumber))
+        Next
         Dim oForm As New frmSearch
         oForm.Show()
         oForm.butImport.PerformClick()
         Assert.Equal("", oForm.lblResult.Text)
+        Assert.Null(AuctionItems(ITEM_URL & "110001"))
         oForm.txtSearch.Text = "brass"
         oForm.butImport.PerformClick()
         Assert.Equal("2 items added.", oForm.lblResult.Text)
-        Assert.NotNull(AuctionItems(ITEM_URL & "110001"))
-        oForm.txtSearch.Text = "http://search.ebay.com/search/search.dll?satitle=pocket"
+        Assert.NotNull(AuctionItems(ITEM_URL & "110002"))
+        ' Both brass items are in the list already, so only the knife is new.
+        oForm.txtSearch.Text = "http://search.ebay.com/search/search.dll?satitle=s"
         oForm.butImport.PerformClick()
-        Assert.Equal("2 items added.", oForm.lblResult.Text)
+        Assert.Equal("1 items added.", oForm.lblResult.Text)
         oForm.rbSeller.Checked = True
         oForm.txtSearch.Text = "woodworks"
         oForm.butImport.PerformClick()
-        Assert.Equal("2 items added.", oForm.lblResult.Text)
-        Assert.NotNull(AuctionItems(ITEM_URL & "110004"))
+        Assert.Equal("1 items added.", oForm.lblResult.Text)
         oForm.Close()
+        Assert.Null(AuctionItems(ITEM_URL & "110003"))
+        Assert.Equal(4, AuctionItems.Cast(Of AuctionItem).Count(Function(i) i.ItemURL.StartsWith(ITEM_URL & "11000")))
     End Sub
 
     <Fact>
