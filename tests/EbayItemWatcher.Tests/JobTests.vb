@@ -193,6 +193,13 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub ClickingTheAlertBalloonBringsBackTheHiddenMainWindow()
+        MainForm.Visible = False
+        GetType(NotifyIcon).GetMethod("OnBalloonTipClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MainForm.notifyIcon1, New Object() {EventArgs.Empty})
+        Assert.True(MainForm.Visible)
+    End Sub
+
+    <Fact>
     Public Sub OpenWithTheIntegratedBrowserShowsTheItemInThePane()
         Dim oItem As AuctionItem = NewItem("110001")
         Assert.True(WaitFor(Function() Not IsNothing(oItem.ListViewItem)))
