@@ -32,6 +32,17 @@ Public Class Marquee
         Me._Marquee.StartScroll()
     End Sub
 
+    ''' <summary>
+    ''' The window is shown and hidden on its own thread, whichever thread asks.
+    ''' </summary>
+    Protected Overrides Sub SetVisibleCore(ByVal value As Boolean)
+        If Me.InvokeRequired Then
+            Me.BeginInvoke(New Action(Of Boolean)(AddressOf Me.SetVisibleCore), value)
+        Else
+            MyBase.SetVisibleCore(value)
+        End If
+    End Sub
+
     Public Sub AddAlert(ByVal Alert As Alerter.Alert)
         Me._Marquee.Messages.Add(Alert.Message.Replace(vbCrLf, " "))
     End Sub

@@ -36,10 +36,16 @@ public class Balloon
     }
 
     /// <summary>
-    /// Shows a balloon on the tray icon for the given number of seconds.
+    /// Shows a balloon on the tray icon for the given number of seconds. Like the shell, it takes
+    /// the call from any thread: the balloon is made on the thread of the program's windows.
     /// </summary>
     public static void DisplayBalloon(NotifyIcon icon, string title, string text, BalloonMessageTypes type, int timeout)
     {
-        icon.ShowBalloonTip(timeout * 1000, title, text, (ToolTipIcon)type);
+        MethodInvoker show = delegate { icon.ShowBalloonTip(timeout * 1000, title, text, (ToolTipIcon)type); };
+        Form owner = Application.OpenForms.Count > 0 ? Application.OpenForms[0] : null;
+        if (owner != null && owner.InvokeRequired)
+            owner.BeginInvoke(show);
+        else
+            show();
     }
 }

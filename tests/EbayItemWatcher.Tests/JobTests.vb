@@ -154,18 +154,26 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub TestAlertStyleScrollsATestAlertInTheTicker()
+    Public Sub ATestAlertShowsItsBalloonAndReopensTheClosedTickerOnTheWindowsThread()
         Dim oMarquee As TickerControls.Marquee = [Global].Ticker.Controls.OfType(Of TickerControls.Marquee).First
         Dim iBefore As Integer = oMarquee.Messages.Count
         Dim oForm As New frmSettings
         oForm.Show()
         oForm.ddlAlertStyle.Text = "Balloon"
         oForm.chkShowTicker.Checked = True
+        ' Closed as a click on its end image does.
+        [Global].Ticker.Hide()
         oForm.btnTestAlert.PerformClick()
         oForm.Close()
-        Assert.True(WaitFor(Function() oMarquee.Messages.Count = iBefore + 1))
+        ' The alert thread adds the alert, but only this thread, the windows' own, shows the ticker.
+        Assert.True(SpinWait.SpinUntil(Function() oMarquee.Messages.Count = iBefore + 1, 10000))
+        Thread.Sleep(300)
+        Assert.False([Global].Ticker.Visible)
+        Assert.True(WaitFor(Function() [Global].Ticker.Visible))
         Assert.Contains("This is a test alert message.", oMarquee.Messages(iBefore).ToString)
-        Assert.True([Global].Ticker.Visible)
+        Dim oBalloon As Func(Of Form) = Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Text.Contains("This is a test alert message."))
+        Assert.True(WaitFor(Function() Not IsNothing(oBalloon())))
+        Assert.False(oBalloon().InvokeRequired)
         AppSettings.AppValues.ShowTicker = False
     End Sub
 
