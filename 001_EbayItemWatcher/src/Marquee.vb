@@ -26,8 +26,10 @@ Public Class Marquee
         Me.Controls.Add(Me._Marquee)
         Me.Controls.Add(Me._EndControl)
         Me.Location = New Point(Screen.PrimaryScreen.WorkingArea.Right - Me.Width, Screen.PrimaryScreen.WorkingArea.Bottom - Me.Height)
-        ' The window is made on the program's own thread, whichever thread shows it later.
+        ' The window and its scrolling control are made on the program's own thread, whichever thread
+        ' shows it or draws the scroll later, so the pointer's messages reach the control.
         Me.CreateHandle()
+        Dim hMarquee As IntPtr = Me._Marquee.Handle
         SetTickerSpeed()
         Me._Marquee.StartScroll()
     End Sub

@@ -171,6 +171,8 @@ Public Class JobTests
         Assert.False([Global].Ticker.Visible)
         Assert.True(WaitFor(Function() [Global].Ticker.Visible))
         Assert.Contains("This is a test alert message.", oMarquee.Messages(iBefore).ToString)
+        ' The scrolling control's pointer messages reach it only if its window is this thread's too.
+        Assert.False(oMarquee.InvokeRequired)
         Dim oBalloon As Func(Of Form) = Function() Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Text.Contains("This is a test alert message."))
         Assert.True(WaitFor(Function() Not IsNothing(oBalloon())))
         Assert.False(oBalloon().InvokeRequired)
