@@ -181,6 +181,9 @@ namespace ListViewVBX.ListViewVBX
 
                 if (lvItem is object)
                 {
+                    // A row with only its main column has no subitem to scan, so it is column 0.
+                    lvSubItem = lvItem.SubItems[0];
+                    iColIndex = 0;
                     int iIndex;
                     var loopTo = lvItem.SubItems.Count - 1;
                     // Starts at 1 because the rectangle query is asked for subitems; column 0 is
@@ -267,11 +270,12 @@ namespace ListViewVBX.ListViewVBX
         }
 
         /// <summary>
-        /// The base handler is not called, so MouseMove subscribers on this control are not raised.
+        /// Raises MouseMove, then SubItemMouseOver with the row and column under the pointer.
         /// </summary>
         protected override void OnMouseMove(MouseEventArgs e)
         {
             SubItemMouseOverEventArgs args1;
+            base.OnMouseMove(e);
 
             // Runs a hit test on each move even with no subscribers, and can throw, as errors from
             // GetListViewSubItem are rethrown wrapped.

@@ -15,7 +15,7 @@ namespace TickerControls
     {
         private System.ComponentModel.Container components = null;
 
-        private ArrayList _Messages = new ArrayList();
+        private ArrayList _Messages = ArrayList.Synchronized(new ArrayList());
         private int _PauseDuration = 100;
         private Thread _DrawThread = null;
         private Point _Offset;
@@ -78,10 +78,15 @@ namespace TickerControls
         {
             if (disposing)
             {
+                // The draw thread ends at its next check and draws nothing on the disposed control.
+                _Running = false;
                 if (components != null)
                 {
                     components.Dispose();
                 }
+                _foreBrush?.Dispose();
+                _backBrush?.Dispose();
+                _borderPen?.Dispose();
             }
 
             base.Dispose(disposing);
@@ -152,13 +157,18 @@ namespace TickerControls
         {
             // Brushes capture the colors at start, so later ForeColor or BackColor changes show
             // only after StartScroll runs again. They must exist before the thread starts because
-            // every frame uses them.
+            // every frame uses them; those of an earlier start are released.
+            _foreBrush?.Dispose();
+            _backBrush?.Dispose();
+            _borderPen?.Dispose();
             _foreBrush = new SolidBrush(this.ForeColor);
             _backBrush = new SolidBrush(this.BackColor);
             _borderPen = new Pen(Color.DarkGray);
-            // Set before the thread starts, otherwise its loop would exit at once.
+            // Set before the thread starts, otherwise its loop would exit at once. An earlier thread
+            // ends at its next check, as it is no longer the draw thread.
             _Running = true;
             _DrawThread = new Thread(new ThreadStart(DrawText));
+            _DrawThread.IsBackground = true;
             _DrawThread.Start();
         }
 
@@ -186,7 +196,7 @@ namespace TickerControls
             // default width of 150 gives 150/8 = 18 characters.
             int viewLength = (this.Width/8);
 
-            while (_Running)
+            while (_Running && _DrawThread == Thread.CurrentThread)
             {
                 //if it has been resized, start up a new thread and quit
                 //current thread
@@ -196,6 +206,7 @@ namespace TickerControls
                     // returns so only one loop keeps drawing.
                     _Resized = false;
                     _DrawThread = new Thread(new ThreadStart(DrawText));
+                    _DrawThread.IsBackground = true;
                     _DrawThread.Start();
                     return;
                 }
@@ -209,6 +220,9 @@ namespace TickerControls
                     
                     // With no messages the builder stays empty, and only the background and border
                     // lines are drawn.
+                    // The list is locked while it is read, so messages removed meanwhile on
+                    // another thread can't shorten it under the loop.
+                    lock (_Messages.SyncRoot)
                     if (_Messages.Count > 0)
                     {
                         //loop through all of the headlines, and add them.
@@ -266,12 +280,13 @@ namespace TickerControls
         /// <param name="text">The single string to draw to the control</param>
         private void RenderControl(string text)
         {
-            Graphics g = this.CreateGraphics();
+            Graphics g = null;
 
-            // Any drawing failure is swallowed so the scroll thread keeps running, and the
-            // graphics object is still disposed below.
+            // Any drawing failure, a disposed control's included, is swallowed so the scroll
+            // thread keeps running, and the graphics object is still disposed below.
             try
             {
+                g = this.CreateGraphics();
                 //draw the background
                 Rectangle drawRect = new Rectangle(0, 0, (int)g.VisibleClipBounds.Width, (int)g.VisibleClipBounds.Height); 
                 g.FillRectangle(_backBrush, drawRect);
@@ -290,7 +305,8 @@ namespace TickerControls
             {
             }
             
-            g.Dispose();
+            if (g != null)
+                g.Dispose();
         }
         #endregion 
     }

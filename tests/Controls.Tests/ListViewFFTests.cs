@@ -36,17 +36,38 @@ namespace Controls.Tests
         }
 
         [Fact]
-        public void MovingOverNoRowReportsNoRowOrColumn()
+        public void MovingOverNoRowRaisesMouseMoveAndReportsNoRowOrColumn()
         {
             using (var list = new ListViewUnderTest())
             {
                 SubItemMouseOverEventArgs seen = null;
+                int moves = 0;
                 list.SubItemMouseOver += (sender, e) => seen = e;
+                list.MouseMove += (sender, e) => moves++;
                 list.MoveMouse(5, 7);
+                Assert.Equal(1, moves);
                 Assert.Null(seen.ListItem);
                 Assert.Equal(-1, seen.SubItemIndex);
                 Assert.Equal(5, seen.X);
                 Assert.Equal(7, seen.Y);
+            }
+        }
+
+        [Fact]
+        public void MovingOverARowWithOnlyItsMainColumnReportsThatRowInColumnZero()
+        {
+            using (var form = new Form())
+            {
+                var list = new ListViewUnderTest { View = View.Details, Dock = DockStyle.Fill };
+                list.Columns.Add("Title", 100);
+                var row = list.Items.Add("Lamp");
+                form.Controls.Add(list);
+                form.Show();
+                SubItemMouseOverEventArgs seen = null;
+                list.SubItemMouseOver += (sender, e) => seen = e;
+                list.MoveMouse(row.Bounds.X + 5, row.Bounds.Y + 2);
+                Assert.Same(row, seen.ListItem);
+                Assert.Equal(0, seen.SubItemIndex);
             }
         }
     }

@@ -1,5 +1,7 @@
 using System;
 using System.Drawing;
+using System.Reflection;
+using System.Threading;
 using System.Windows.Forms;
 using TickerControls;
 using Xunit;
@@ -19,6 +21,11 @@ namespace Controls.Tests
         private class MarqueeUnderTest : Marquee
         {
             public void MoveMouse(MouseButtons button, int x, int y) { OnMouseMove(new MouseEventArgs(button, 0, x, y, 0)); }
+        }
+
+        private static Thread DrawThread(Marquee marquee)
+        {
+            return (Thread)typeof(Marquee).GetField("_DrawThread", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(marquee);
         }
 
         private static Form WindowWith(Control control)
@@ -73,6 +80,32 @@ namespace Controls.Tests
                 marquee.MoveMouse(MouseButtons.Left, 60, 9);
                 Assert.Equal(new Point(30, 5), marquee.MouseOffset);
             }
+        }
+
+        [Fact]
+        public void OneThreadScrollsWhileMessagesChangeAndNoneOutlivesTheControl()
+        {
+            var marquee = new Marquee { PauseDuration = 1 };
+            IntPtr handle = marquee.Handle;
+            marquee.StartScroll();
+            Thread first = DrawThread(marquee);
+            // Restarted before the first thread wakes from its sleep.
+            marquee.Stop();
+            marquee.StartScroll();
+            Thread second = DrawThread(marquee);
+            Assert.True(first.Join(2000));
+            Assert.True(second.IsBackground);
+            DateTime end = DateTime.Now.AddMilliseconds(500);
+            while (DateTime.Now < end)
+            {
+                for (int i = 0; i < 20; i++)
+                    marquee.Messages.Add("Alert " + i);
+                marquee.Messages.Clear();
+            }
+            Assert.True(second.IsAlive);
+            // Disposed while still scrolling, as when its window is closed.
+            marquee.Dispose();
+            Assert.True(second.Join(2000));
         }
     }
 }
