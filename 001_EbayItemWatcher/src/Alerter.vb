@@ -15,7 +15,7 @@ Public Class Alerter
 
 #Region "Properties"
 
-    Private _Alerts As New Queue
+    Private _Alerts As Queue = Queue.Synchronized(New Queue)
     Public ReadOnly Property Alerts() As Queue
         Get
             Return _Alerts
@@ -31,11 +31,12 @@ Public Class Alerter
     Public Sub New()
         _Monitor = New Thread(AddressOf CheckAlerts)
         _Monitor.Name = "AlertMonitor"
+        _Monitor.IsBackground = True
         _Monitor.Start()
     End Sub
 
     ''' <summary>
-    ''' Runs forever on the monitor thread and takes at most one alert per one-second pass. While a
+    ''' Runs on the monitor thread until the program ends and takes at most one alert per one-second pass. While a
     ''' message box is open the loop waits, so later alerts stay queued until it is dismissed.
     ''' </summary>
     Private Sub CheckAlerts()
@@ -49,8 +50,8 @@ Public Class Alerter
                 'Get the Alert
                 objAlert = CType(Me.Alerts.Dequeue, Alerter.Alert)
 
-                'Is not a test alert
-                If objAlert.AlertType <> AlertTypes.Test Then MainForm.HighlightAlert(objAlert)
+                'Is not a test alert: marked on the list by the main window's own thread
+                If objAlert.AlertType <> AlertTypes.Test Then MainForm.BeginInvoke(New Action(Of Alert)(AddressOf MainForm.HighlightAlert), objAlert)
 
                 'Check that we acutally have an alert
                 If Not IsNothing(objAlert) Then
@@ -165,7 +166,8 @@ Public Class Alerter
 
         ' 1) Transforms the file into a memory stream
         ' 2) Converts the memory stream into an array of bytes
-        ' 3) Calls to the PlaySound APIs
+        ' 3) Calls to the PlaySound APIs, which play the sound to its end before returning, so the
+        '    buffer stays pinned while it plays
         Public Shared Function PlayWav(ByVal FilePath As String) As Boolean
 
             Dim mystream As Stream
@@ -177,12 +179,12 @@ Public Class Alerter
 
             Try
                 '1)
-                mystream = File.Open(FilePath, FileMode.Open)
+                mystream = File.Open(FilePath, FileMode.Open, FileAccess.Read)
                 Dim data As Byte() = New Byte(CInt(mystream.Length)) {}
                 '2)
                 mystream.Read(data, 0, CInt(mystream.Length))
                 '3)
-                success = PlaySoundApi(data, IntPtr.Zero, SND_MEMORY Or SND_ASYNC)
+                success = PlaySoundApi(data, IntPtr.Zero, SND_MEMORY)
             Catch ex As Exception
                 ' On failure the error is reported and False is returned.
                 ShowErrorMsg(New Exception("Funtion 'PlaySound' has failed.", ex))

@@ -30,7 +30,7 @@ Public Class CategoryArray
 			Return Nothing
 		End Get
 		Set(ByVal Value As CategoryItem)
-			Item(Field) = Value
+			MyBase.Item(IndexOf(Item(Field))) = Value
 		End Set
 	End Property
 

@@ -36,7 +36,7 @@ Public Class ImageCacheArray
 			Return Nothing
 		End Get
 		Set(ByVal Value As ImageCacheItem)
-			Item(URL) = Value
+			MyBase.Item(IndexOf(Item(URL))) = Value
 		End Set
 	End Property
 End Class

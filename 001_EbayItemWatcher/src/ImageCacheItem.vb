@@ -28,9 +28,10 @@ Public Class ImageCacheItem
 		' stays Nothing.
 		If Not URL.Equals(String.Empty) Then
 			Try
-				_Image = New Bitmap(GetURLStream(New Uri(URL)))
-				' Scaled to 72x72 whatever the source aspect ratio.
-				_Image = New Bitmap(_Image, 72, 72)
+				Using oStream As IO.Stream = GetURLStream(New Uri(URL)), oImage As New Bitmap(oStream)
+					' Scaled to 72x72 whatever the source aspect ratio.
+					_Image = New Bitmap(oImage, 72, 72)
+				End Using
 			Catch ex As Exception
 			End Try
 		End If

@@ -32,7 +32,7 @@ Public Class TextQualifierArray
 			Return Nothing
 		End Get
 		Set(ByVal Value As TextQualifier)
-			Item(Field) = Value
+			MyBase.Item(IndexOf(Item(Field))) = Value
 		End Set
 	End Property
 

@@ -36,10 +36,10 @@ Public Class frmAddItem
             Return
         End If
 
-        ' An all-numeric entry is treated as an item number and built into a view-item address;
-        ' anything else is passed on as an address.
-        If IsNumeric(strItemDetail) Then
-            MainForm.AddNewItem("http://cgi.ebay.com/ws/eBayISAPI.dll?ViewItem&item=" & strItemDetail)
+        ' An entry of digits alone, spaces around them aside, is treated as an item number and
+        ' built into a view-item address; anything else is passed on as an address.
+        If System.Text.RegularExpressions.Regex.IsMatch(strItemDetail, "^\s*\d+\s*$") Then
+            MainForm.AddNewItem("http://cgi.ebay.com/ws/eBayISAPI.dll?ViewItem&item=" & strItemDetail.Trim)
         Else
             MainForm.AddNewItem(strItemDetail)
         End If

@@ -22,8 +22,11 @@ Public Class frmDetail
             ' With an empty URL the last image is kept, or Nothing if none was loaded yet.
             If Not _AuctionItem.ImageURL.Equals(String.Empty) Then
                 ' Each URL is added to ImageCache once, and later reads reuse that entry.
-                If IsNothing(ImageCache.Item(_AuctionItem.ImageURL)) Then ImageCache.Add(New ImageCacheItem(_AuctionItem.ImageURL))
-                _Image = CType(ImageCache.Item(_AuctionItem.ImageURL).Image, Bitmap)
+                ' The cache is locked meanwhile, as the info bubble's loader fills it too.
+                SyncLock ImageCache
+                    If IsNothing(ImageCache.Item(_AuctionItem.ImageURL)) Then ImageCache.Add(New ImageCacheItem(_AuctionItem.ImageURL))
+                    _Image = CType(ImageCache.Item(_AuctionItem.ImageURL).Image, Bitmap)
+                End SyncLock
             End If
             EbayImage = _Image
         End Get

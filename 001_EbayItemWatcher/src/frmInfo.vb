@@ -19,6 +19,8 @@ Public Class frmInfo
         ' painted image come from one resource.
         bm = CType(rm.GetObject("$this.BackgroundImage"), Bitmap)
         BitmapRegion.CreateControlRegion(Me, bm)
+        ' The window is made on the program's own thread, which LoadImage hands each picture to.
+        Me.CreateHandle()
 
         lblStartUpInfo.Text = "To add auction items to the list you can either:" & vbNewLine
         lblStartUpInfo.Text &= vbNewLine
@@ -159,13 +161,19 @@ Public Class frmInfo
     Public Sub LoadImage()
         ' Any exception is swallowed, leaving the blank placeholder set in ShowInfo.
         Try
+            Dim oItem As AuctionItem = _Item
+            Dim oImage As Image
             ' An entry is added to ImageCache only when none exists for this URL; later calls
-            ' reuse it.
-            If (IsNothing(ImageCache.Item(_Item.ImageURL))) Then
-                ImageCache.Add(New ImageCacheItem(_Item.ImageURL))
-            End If
+            ' reuse it. One loader at a time looks and adds, so a URL gets one entry.
+            SyncLock ImageCache
+                If (IsNothing(ImageCache.Item(oItem.ImageURL))) Then
+                    ImageCache.Add(New ImageCacheItem(oItem.ImageURL))
+                End If
+                oImage = ImageCache.Item(oItem.ImageURL).Image
+            End SyncLock
 
-            pbImage.Image = ImageCache.Item(_Item.ImageURL).Image
+            ' Shown by the window's own thread, and only while it still shows this item.
+            Me.BeginInvoke(New MethodInvoker(Sub() If oItem Is _Item Then pbImage.Image = oImage))
 
         Catch ex As System.Exception
         End Try

@@ -359,7 +359,7 @@ Partial Public Class frmMain
     ''' Keeps the browser height the user set with the splitter for the next show and for the
     ''' settings file.
     ''' </summary>
-    Private Sub Splitter1_DragLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Splitter1.DragLeave
+    Private Sub Splitter1_SplitterMoved(ByVal sender As Object, ByVal e As System.EventArgs) Handles Splitter1.SplitterMoved
         AppSettings.MainFormSettings.BrowserHeight = Me.AxWebBrowser1.Height
     End Sub
 
@@ -593,8 +593,9 @@ Partial Public Class frmMain
                 Me.mnuStart.Text = "Start Monitor"
                 Me.mnuStartMain.Text = "Start Monitor"
                 Me.notifyIcon1.Text = Me.Text
-                'Hide the stop button if the monitor has been stopped
+                'Hide the stop button if the monitor has been stopped, and show start on a shown bar
                 Me.pbStop.Visible = False
+                Me.pbStart.Visible = AppSettings.AppValues.ShowControlBar
                 'Clear all alerts
                 ClearAlerts()
             Else
@@ -602,8 +603,8 @@ Partial Public Class frmMain
                 'Change the MnuStrips text
                 Me.mnuStart.Text = "Stop Monitor"
                 Me.mnuStartMain.Text = "Stop Monitor"
-                'Show the stop button if the monitor has been started
-                Me.pbStop.Visible = True
+                'Show the stop button on a shown bar if the monitor has been started
+                Me.pbStop.Visible = AppSettings.AppValues.ShowControlBar
                 Me.notifyIcon1.Text = Me.Text & " - Running"
             End If
 

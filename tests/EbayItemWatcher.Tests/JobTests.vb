@@ -73,7 +73,9 @@ Public Class JobTests
         Monitor.CheckItem(oOther)
         Assert.Equal("£23.00", oOther.Price)
         Assert.Equal(New Object() {Alerter.AlertTypes.PriceChanged}, colAlerts.ToArray)
-        ' The alert reaches the Alerter, which marks it on the item.
+        ' The alert reaches the Alerter, which has this thread, the windows' own, mark it on the item.
+        Thread.Sleep(1500)
+        Assert.False(oWatched.ActiveAlertPriceChanged)
         Assert.True(WaitFor(Function() oWatched.ActiveAlertPriceChanged))
     End Sub
 
@@ -185,6 +187,42 @@ Public Class JobTests
         GetType(Control).GetMethod("OnMouseHover", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MainForm.lvWatches, New Object() {EventArgs.Empty})
         Assert.True(InfoBubble.Visible)
         Assert.True(InfoBubble.lblStartUpInfo.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub TheInfoBubbleShowsThePictureOfTheItemItShowsNowOnTheWindowsThread()
+        ' The first item's picture comes from a pipe, which ends only once another program opens and
+        ' closes it. The loader holds it open for reading meanwhile.
+        Dim strPipe As String = IO.Path.GetTempFileName()
+        IO.File.Delete(strPipe)
+        Diagnostics.Process.Start("mkfifo", strPipe).WaitForExit()
+        ' A pointer resting on the list would show the bubble's start-up help instead.
+        AppSettings.AppValues.ShowInfoBubble = False
+        Dim oSlow As New AuctionItem
+        oSlow.ImageURL = New Uri(strPipe).AbsoluteUri
+        Dim oItem As AuctionItem = NewItem("110002")
+        Monitor.CheckItem(oItem)
+        Dim oCached As Func(Of AuctionItem, ImageCacheItem) = Function(i)
+                                                                 SyncLock ImageCache
+                                                                     Return ImageCache(i.ImageURL)
+                                                                 End SyncLock
+                                                             End Function
+        InfoBubble.Handle_ShowInfo(Drawing.Point.Empty, oSlow)
+        Thread.Sleep(300)
+        InfoBubble.Handle_ShowInfo(Drawing.Point.Empty, oItem)
+        Dim oBlank As Drawing.Image = InfoBubble.pbImage.Image
+        Diagnostics.Process.Start("cp", "/dev/null " & strPipe).WaitForExit()
+        Assert.True(SpinWait.SpinUntil(Function() Not IsNothing(oCached(oSlow)) AndAlso Not IsNothing(oCached(oItem)), 10000))
+        ' Each loader hands its picture to this thread, the window's own.
+        Thread.Sleep(300)
+        Assert.Same(oBlank, InfoBubble.pbImage.Image)
+        Assert.True(WaitFor(Function() InfoBubble.pbImage.Image Is oCached(oItem).Image))
+        ' The first item's loader, which ended first, leaves it so.
+        WaitFor(Function() False, 1)
+        Assert.NotNull(InfoBubble.pbImage.Image)
+        Assert.Same(oCached(oItem).Image, InfoBubble.pbImage.Image)
+        IO.File.Delete(strPipe)
+        AppSettings.AppValues.ShowInfoBubble = True
     End Sub
 
     <Fact>

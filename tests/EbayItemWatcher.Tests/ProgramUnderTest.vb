@@ -36,8 +36,6 @@ Public Module ProgramUnderTest
         AppSettings.AppValues.CheckVersion = False
         AppSettings.AppValues.PlayAlertSound = False
         [Global].Alerter = New Alerter
-        ' The alert loop runs for ever; here it must not keep the test run alive.
-        CType(GetType(Alerter).GetField("_Monitor", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue([Global].Alerter), Thread).IsBackground = True
         [Global].Ticker = New Marquee
         InfoBubble = New frmInfo
         MainForm = New frmMain

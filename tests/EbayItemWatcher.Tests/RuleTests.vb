@@ -66,6 +66,31 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Public Sub AssigningByKeyReplacesTheEntryWithThatKey()
+        Dim oQualifiers As New TextQualifierArray
+        Dim oQualifier As New TextQualifier
+        oQualifier.Field = "Price"
+        oQualifiers.Add(New TextQualifier)
+        oQualifiers.Add(New TextQualifier)
+        oQualifiers(1).Field = "Price"
+        oQualifiers("price") = oQualifier
+        Assert.Same(oQualifier, oQualifiers(1))
+        Dim oCategories As New CategoryArray
+        Dim oCategory As New CategoryItem
+        oCategory.Value = "2"
+        oCategories.Add(New CategoryItem)
+        oCategories(0).Value = "2"
+        oCategories("2") = oCategory
+        Assert.Same(oCategory, oCategories(0))
+        Dim oCache As New ImageCacheArray
+        Dim oCacheItem As New ImageCacheItem("")
+        oCache.Add(New ImageCacheItem(""))
+        oCache("") = oCacheItem
+        Assert.Same(oCacheItem, oCache(0))
+        Assert.Equal(1, oCache.Count)
+    End Sub
+
+    <Fact>
     Public Sub AListFileMergesIntoTheListByAddress()
         Dim oList As New AuctionItemArray
         Dim oItem As New AuctionItem
