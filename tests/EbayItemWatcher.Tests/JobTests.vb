@@ -217,7 +217,7 @@ Public Class JobTests
         Thread.Sleep(300)
         Assert.Same(oBlank, InfoBubble.pbImage.Image)
         Assert.True(WaitFor(Function() InfoBubble.pbImage.Image Is oCached(oItem).Image))
-        ' The first item's loader, which ended first, leaves it so.
+        ' Whichever order the two loaders end in, the picture stays the shown item's.
         WaitFor(Function() False, 1)
         Assert.NotNull(InfoBubble.pbImage.Image)
         Assert.Same(oCached(oItem).Image, InfoBubble.pbImage.Image)
