@@ -36,8 +36,9 @@ Public Class Alerter
     End Sub
 
     ''' <summary>
-    ''' Runs on the monitor thread until the program ends and takes at most one alert per one-second pass. While a
-    ''' message box is open the loop waits, so later alerts stay queued until it is dismissed.
+    ''' Runs on the monitor thread until the program ends and takes at most one alert per one-second
+    ''' pass. While a message box is open the loop waits, so later alerts stay queued until it is
+    ''' dismissed.
     ''' </summary>
     Private Sub CheckAlerts()
 
