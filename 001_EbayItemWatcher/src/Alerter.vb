@@ -158,7 +158,6 @@ Public Class Alerter
     End Class
 
     Private Class PlaySound
-        Private Const SND_ASYNC As Integer = &H1
         Private Const SND_MEMORY As Integer = &H4
 
         <System.Runtime.InteropServices.DllImport("Winmm.dll", EntryPoint:="PlaySound", CharSet:=System.Runtime.InteropServices.CharSet.Auto, SetLastError:=True)> _
