@@ -20,7 +20,7 @@ Public Class AuctionItemArray
     Private ReadOnly Property XMLSerialiser() As XmlSerializer
         Get
             ' Built once and reused, since constructing an XmlSerializer is costly.
-            If IsNothing(_XMLSerialiser) Then _XMLSerialiser = New XmlSerializer((Me.GetType))
+            If IsNothing(_XMLSerialiser) Then _XMLSerialiser = New XmlSerializer(Me.GetType)
             Return _XMLSerialiser
         End Get
     End Property
@@ -90,9 +90,9 @@ Public Class AuctionItemArray
             'First open the file
             If File.Exists(Path) Then
                 fs = New StreamReader(Path)
-                tmp = CType(XMLSerialiser.Deserialize(fs), Global.EbayItemWatcher.AuctionItemArray)
+                tmp = CType(XMLSerialiser.Deserialize(fs), AuctionItemArray)
                 'Add to this instance
-                Dim item As Global.EbayItemWatcher.AuctionItem
+                Dim item As AuctionItem
                 For Each item In tmp
                     Me.Add(item)
                 Next

@@ -35,7 +35,7 @@ Public Class CategoryArray
 	End Property
 
 	Overloads Function Add(ByVal newCategoryItem As CategoryItem) As Integer
-		Return MyBase.Add(CType(newCategoryItem, Object))
+		Return MyBase.Add(newCategoryItem)
 	End Function
 
 

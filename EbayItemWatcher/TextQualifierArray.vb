@@ -37,7 +37,7 @@ Public Class TextQualifierArray
 	End Property
 
 	Overloads Function Add(ByVal newTextQualifier As TextQualifier) As Integer
-		Return MyBase.Add(CType(newTextQualifier, Object))
+		Return MyBase.Add(newTextQualifier)
 	End Function
 
 End Class

@@ -47,12 +47,12 @@ Partial Class frmDetail
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents chkQuantityChanged As System.Windows.Forms.CheckBox
     Friend WithEvents chkPriceChanged As System.Windows.Forms.CheckBox
-    Friend WithEvents chkHighedtBidderChanged As System.Windows.Forms.CheckBox
+    Friend WithEvents chkHighestBidderChanged As System.Windows.Forms.CheckBox
     Friend WithEvents chkAuctionEnds As System.Windows.Forms.CheckBox
     Friend WithEvents lblAboutToEnd As System.Windows.Forms.Label
     Friend WithEvents Label12 As System.Windows.Forms.Label
     Friend WithEvents Label18 As System.Windows.Forms.Label
-    Friend WithEvents txtSartingBid As System.Windows.Forms.TextBox
+    Friend WithEvents txtStartingBid As System.Windows.Forms.TextBox
     Friend WithEvents txtLocation As System.Windows.Forms.TextBox
     Friend WithEvents Label15 As System.Windows.Forms.Label
     Friend WithEvents Label17 As System.Windows.Forms.Label
@@ -99,10 +99,10 @@ Partial Class frmDetail
         Me.chkNewBid = New System.Windows.Forms.CheckBox
         Me.chkPriceChanged = New System.Windows.Forms.CheckBox
         Me.chkQuantityChanged = New System.Windows.Forms.CheckBox
-        Me.chkHighedtBidderChanged = New System.Windows.Forms.CheckBox
+        Me.chkHighestBidderChanged = New System.Windows.Forms.CheckBox
         Me.chkAuctionEnds = New System.Windows.Forms.CheckBox
         Me.lblAboutToEnd = New System.Windows.Forms.Label
-        Me.txtSartingBid = New System.Windows.Forms.TextBox
+        Me.txtStartingBid = New System.Windows.Forms.TextBox
         Me.Label12 = New System.Windows.Forms.Label
         Me.txtHistory = New System.Windows.Forms.TextBox
         Me.Label13 = New System.Windows.Forms.Label
@@ -398,7 +398,7 @@ Partial Class frmDetail
         Me.GroupBox1.Controls.Add(Me.chkNewBid)
         Me.GroupBox1.Controls.Add(Me.chkPriceChanged)
         Me.GroupBox1.Controls.Add(Me.chkQuantityChanged)
-        Me.GroupBox1.Controls.Add(Me.chkHighedtBidderChanged)
+        Me.GroupBox1.Controls.Add(Me.chkHighestBidderChanged)
         Me.GroupBox1.Controls.Add(Me.chkAuctionEnds)
         Me.GroupBox1.Location = New System.Drawing.Point(8, 208)
         Me.GroupBox1.Name = "GroupBox1"
@@ -431,13 +431,13 @@ Partial Class frmDetail
         Me.chkQuantityChanged.TabIndex = 2
         Me.chkQuantityChanged.Text = "Quantity Changes"
         '
-        'chkHighedtBidderChanged
+        'chkHighestBidderChanged
         '
-        Me.chkHighedtBidderChanged.Location = New System.Drawing.Point(8, 24)
-        Me.chkHighedtBidderChanged.Name = "chkHighedtBidderChanged"
-        Me.chkHighedtBidderChanged.Size = New System.Drawing.Size(152, 24)
-        Me.chkHighedtBidderChanged.TabIndex = 0
-        Me.chkHighedtBidderChanged.Text = "Highest Bidder Changes"
+        Me.chkHighestBidderChanged.Location = New System.Drawing.Point(8, 24)
+        Me.chkHighestBidderChanged.Name = "chkHighestBidderChanged"
+        Me.chkHighestBidderChanged.Size = New System.Drawing.Size(152, 24)
+        Me.chkHighestBidderChanged.TabIndex = 0
+        Me.chkHighestBidderChanged.Text = "Highest Bidder Changes"
         '
         'chkAuctionEnds
         '
@@ -459,17 +459,17 @@ Partial Class frmDetail
         Me.lblAboutToEnd.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblAboutToEnd.Visible = False
         '
-        'txtSartingBid
+        'txtStartingBid
         '
-        Me.txtSartingBid.BackColor = System.Drawing.SystemColors.ScrollBar
-        Me.txtSartingBid.BorderStyle = System.Windows.Forms.BorderStyle.None
-        Me.txtSartingBid.Location = New System.Drawing.Point(96, 184)
-        Me.txtSartingBid.Name = "txtSartingBid"
-        Me.txtSartingBid.ReadOnly = True
-        Me.txtSartingBid.Size = New System.Drawing.Size(88, 13)
-        Me.txtSartingBid.TabIndex = 5
-        Me.txtSartingBid.TabStop = False
-        Me.txtSartingBid.Text = ""
+        Me.txtStartingBid.BackColor = System.Drawing.SystemColors.ScrollBar
+        Me.txtStartingBid.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.txtStartingBid.Location = New System.Drawing.Point(96, 184)
+        Me.txtStartingBid.Name = "txtStartingBid"
+        Me.txtStartingBid.ReadOnly = True
+        Me.txtStartingBid.Size = New System.Drawing.Size(88, 13)
+        Me.txtStartingBid.TabIndex = 5
+        Me.txtStartingBid.TabStop = False
+        Me.txtStartingBid.Text = ""
         '
         'Label12
         '
@@ -623,7 +623,7 @@ Partial Class frmDetail
         Me.Controls.Add(Me.Label14)
         Me.Controls.Add(Me.txtHistory)
         Me.Controls.Add(Me.Label13)
-        Me.Controls.Add(Me.txtSartingBid)
+        Me.Controls.Add(Me.txtStartingBid)
         Me.Controls.Add(Me.Label12)
         Me.Controls.Add(Me.lblAboutToEnd)
         Me.Controls.Add(Me.GroupBox1)

@@ -57,7 +57,7 @@ Public Class frmDetail
                     ' Setting Checked to a new value raises CheckedChanged, whose handler writes
                     ' the flag back and calls ApplyItemDetail. chkAuctionEnds and chkNewBid use
                     ' Click instead, which a change made in code does not raise.
-                    Me.chkHighedtBidderChanged.Checked = .AlertHighBidderChanged
+                    Me.chkHighestBidderChanged.Checked = .AlertHighBidderChanged
                     Me.chkPriceChanged.Checked = .AlertPriceChanged
                     Me.chkQuantityChanged.Checked = .AlertQuantityChanged
                     Me.chkAuctionEnds.Checked = .AlertAuctionEnded
@@ -65,7 +65,7 @@ Public Class frmDetail
                     Me.lblAboutToEnd.Visible = .AboutToEnd
                     Me.txtDuration.Text = .Duration
                     Me.txtHistory.Text = .Bids
-                    Me.txtSartingBid.Text = .StartBid
+                    Me.txtStartingBid.Text = .StartBid
                     Me.txtStartTime.Text = .StartTime
                     Me.chkNewBid.Checked = .AlertNewBid
                     Me.txtPostage.Text = .Postage
@@ -85,9 +85,9 @@ Public Class frmDetail
     End Sub
 
 
-    Private Sub chkHighedtBidderChanged_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkHighedtBidderChanged.CheckedChanged
+    Private Sub chkHighestBidderChanged_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkHighestBidderChanged.CheckedChanged
         If Not IsNothing(_AuctionItem) Then
-            _AuctionItem.AlertHighBidderChanged = Me.chkHighedtBidderChanged.Checked
+            _AuctionItem.AlertHighBidderChanged = Me.chkHighestBidderChanged.Checked
             MainForm.ApplyItemDetail(_AuctionItem)
         End If
     End Sub

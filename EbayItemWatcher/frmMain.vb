@@ -18,7 +18,7 @@ Partial Public Class frmMain
     Private Const ALERT_IMAGE_INDEX As Long = 5
 
     Friend WithEvents notifyIcon1 As System.Windows.Forms.NotifyIcon
-    Friend WithEvents myBallonEvents As Balloon.NotifyIconBalloon
+    Friend WithEvents myBalloonEvents As Balloon.NotifyIconBalloon
 
     Public Sub New()
         MyBase.New()
@@ -44,11 +44,11 @@ Partial Public Class frmMain
             Me.notifyIcon1 = New System.Windows.Forms.NotifyIcon(Me.components)
             ' The icon file is read from the program folder. If it is missing, the error is shown
             ' and loading goes on without a tray icon.
-            Me.notifyIcon1.Icon = New System.Drawing.Icon(Global.System.Windows.Forms.Application.StartupPath + "\ebayLogoSm.ico")
+            Me.notifyIcon1.Icon = New System.Drawing.Icon(Application.StartupPath + "\ebayLogoSm.ico")
             Me.notifyIcon1.ContextMenu = Me.ContextMenu2
             Me.notifyIcon1.Text = Me.Text
             Me.notifyIcon1.Visible = True
-            Me.myBallonEvents = Balloon.HookBalloonEvents(Me.notifyIcon1)
+            Me.myBalloonEvents = Balloon.HookBalloonEvents(Me.notifyIcon1)
         Catch ex As Exception
             ShowErrorMsg(New Exception("Function 'frmMain_Load' has failed. The system tray icon could not be loaded.", ex))
         End Try
@@ -238,7 +238,7 @@ Partial Public Class frmMain
         End If
     End Function
 
-    Private Sub myBallonEvents_BallonClicked() Handles myBallonEvents.BallonClicked
+    Private Sub myBalloonEvents_BallonClicked() Handles myBalloonEvents.BallonClicked
         'Restore the form state to normal if hidden in the system tray
         If Me.Visible = False Then
             ' The form is made visible before its state is set to Normal, because a hidden form
@@ -298,7 +298,7 @@ Partial Public Class frmMain
 
     Private Sub lvWatches_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lvWatches.KeyUp
         'Delete an object if the delete button is pressed
-        If e.KeyValue = 8 Or e.KeyValue = 46 Then
+        If e.KeyCode = Keys.Back Or e.KeyCode = Keys.Delete Then
             Me.RemoveItems()
         End If
     End Sub
@@ -662,15 +662,13 @@ Partial Public Class frmMain
     Public Sub ApplyItemDetail(ByVal inAuctionItem As AuctionItem)
         Try
             Dim oItem As ListViewItem
-            Dim oLV As ListViewVBX.ListViewVBX.ListViewFF
             Try
                 If IsNothing(inAuctionItem) Then Exit Sub
                 If inAuctionItem.IsDirty = False Then Exit Sub
-                oLV = Me.lvWatches
                 ' Other code that locks the listview waits here. Monitor locks are re-entrant, so
                 ' calls from RefreshListView, which already holds this lock on the same thread, do
                 ' not block.
-                SyncLock oLV
+                SyncLock Me.lvWatches
                     oItem = inAuctionItem.ListViewItem
                     If IsNothing(oItem) Then
                         'If an entry doesn't already exist for the auction item
@@ -859,11 +857,11 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub ApplySort(ByVal ColmunNumber As Integer)
+    Private Sub ApplySort(ByVal ColumnNumber As Integer)
         'Ensure the sorter has been initialised
         If IsNothing(Me.lvWatches.ListViewItemSorter) Then Me.lvWatches.ListViewItemSorter = New WatchListItemSorter
         'Apply the column number to be be ordered by the list view sorter
-        CType(Me.lvWatches.ListViewItemSorter, WatchListItemSorter).SortColumn = ColmunNumber
+        CType(Me.lvWatches.ListViewItemSorter, WatchListItemSorter).SortColumn = ColumnNumber
         'Apply the default sort order
         Me.lvWatches.Sort()
         'Deal with the new row order by assigning colours as previously set out
@@ -912,7 +910,7 @@ Partial Public Class frmMain
                 oStringBuilder.Append(itm.Text)
             End If
         Next
-        oStringBuilder.Append(Chr(13) & Chr(10))
+        oStringBuilder.Append(vbCrLf)
 
         'For every auction item
         For Each oListviewItem As ListViewItem In Me.lvWatches.Items
@@ -929,7 +927,7 @@ Partial Public Class frmMain
                     oStringBuilder.Append(oListviewItem.SubItems(itm.Index).Text.Replace(",", " "))
                 End If
             Next
-            oStringBuilder.Append(Chr(13) & Chr(10))
+            oStringBuilder.Append(vbCrLf)
         Next
 
         Try
@@ -1121,7 +1119,7 @@ Partial Public Class frmMain
         Next
         ' Example: 10 items with 2 pending, 5 successful, 2 ended and 1 failed give "10 (2 - 5 - 2
         ' - 1)". Success fills the "Active" slot of the panel label.
-        Me.sbpCounter.Text = AuctionItems.Count & " (" & intPending & " - " & intSuccess & " - " & intEnded & " - " & intFailure.ToString & ")"
+        Me.sbpCounter.Text = AuctionItems.Count & " (" & intPending & " - " & intSuccess & " - " & intEnded & " - " & intFailure & ")"
     End Sub
 
     Private Sub MenuItem13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

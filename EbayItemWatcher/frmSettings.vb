@@ -102,7 +102,7 @@ Public Class frmSettings
         Me.Close()
     End Sub
 
-    Private Sub btnTestAlert_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTestAlert.Click
+    Private Sub btnTestAlert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTestAlert.Click
         ' These three are written to the stored settings at once, not on close.
         AppSettings.AppValues.AlertStyle = System.Enum.Parse(GetType(AlertStyle), ddlAlertStyle.Text)
         AppSettings.AppValues.PlayAlertSound = chkPlayAlertSound.Checked
