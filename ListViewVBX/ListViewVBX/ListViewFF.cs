@@ -130,9 +130,7 @@ namespace ListViewVBX.ListViewVBX
             // Reading Handle here makes the native window get created inside the constructor.
             messg.HWnd = Handle;
             messg.Msg = (int)WM.SETEXTENDEDLISTVIEWSTYLE;
-            int i = (int)LVS_STYLE.LVS_EX_SUBITEMIMAGES;
-            IntPtr p = new IntPtr(i);
-            messg.LParam = p;
+            messg.LParam = new IntPtr((int)LVS_STYLE.LVS_EX_SUBITEMIMAGES);
             messg.WParam = IntPtr.Zero;
             // Sent through WndProc rather than SendMessage; the extended style goes in LParam and
             // the mask in WParam is zero.
@@ -185,20 +183,17 @@ namespace ListViewVBX.ListViewVBX
                     lvSubItem = lvItem.SubItems[0];
                     iColIndex = 0;
                     int iIndex;
-                    var loopTo = lvItem.SubItems.Count - 1;
                     // Starts at 1 because the rectangle query is asked for subitems; column 0 is
                     // detected only as a point left of column 1.
-                    for (iIndex = 1; iIndex <= loopTo; iIndex++)
+                    for (iIndex = 1; iIndex < lvItem.SubItems.Count; iIndex++)
                     {
                         lvSubItem = lvItem.SubItems[iIndex];
                         var lvSIRect = new RECT();
-                        var rectLW = lvSIRect;
                         // For this query the top field carries the subitem index in, and the call
                         // overwrites the struct with that subitem's bounds.
-                        rectLW.top = iIndex;
-                        rectLW.left = 0;
-                        var ret = -(SendMessage(this.Handle, LVM_GETSUBITEMRECT, lvItem.Index, ref rectLW) ? 1 : 0);
-                        lvSIRect = rectLW;
+                        lvSIRect.top = iIndex;
+                        lvSIRect.left = 0;
+                        SendMessage(this.Handle, LVM_GETSUBITEMRECT, lvItem.Index, ref lvSIRect);
                         // A point left of the first subitem must be in column 0, so scanning stops
                         // there.
                         if (pt.X < lvSIRect.left)
@@ -225,13 +220,11 @@ namespace ListViewVBX.ListViewVBX
                 // are null tests.
                 if (lvSubItem is null | lvItem is null)
                 {
-                    var argsb = new SubItemMouseOverEventArgs(e, null, -1);
-                    args = argsb;
+                    args = new SubItemMouseOverEventArgs(e, null, -1);
                 }
                 else
                 {
-                    var argsa = new SubItemMouseOverEventArgs(e, lvItem, iColIndex);
-                    args = argsa;
+                    args = new SubItemMouseOverEventArgs(e, lvItem, iColIndex);
                 }
 
                 return args;
@@ -274,15 +267,15 @@ namespace ListViewVBX.ListViewVBX
         /// </summary>
         protected override void OnMouseMove(MouseEventArgs e)
         {
-            SubItemMouseOverEventArgs args1;
+            SubItemMouseOverEventArgs args;
             base.OnMouseMove(e);
 
             // Runs a hit test on each move even with no subscribers, and can throw, as errors from
             // GetListViewSubItem are rethrown wrapped.
-            args1 = this.GetListViewSubItem(e, new Point(e.X, e.Y));
+            args = this.GetListViewSubItem(e, new Point(e.X, e.Y));
 
             if (this.SubItemMouseOverEvent != null)
-                this.SubItemMouseOverEvent.Invoke(this, args1);
+                this.SubItemMouseOverEvent.Invoke(this, args);
         }
     }
 
